@@ -2,11 +2,18 @@
 ' environment variable DEPLOYMENT_MANIFEST names plays the program's update location. Installing
 ' files is the deployment host's work and is not rebuilt.
 Imports System.Linq
+Imports System.Runtime.CompilerServices
 Imports System.Xml.Linq
 
 Namespace System.Deployment.Application
 
     Public Class ApplicationDeployment
+
+        Private ReadOnly running As Version
+
+        Private Sub New(running As Version)
+            Me.running = running
+        End Sub
 
         Public Shared ReadOnly Property IsNetworkDeployed As Boolean
             Get
@@ -14,11 +21,19 @@ Namespace System.Deployment.Application
             End Get
         End Property
 
-        Public Shared ReadOnly Property CurrentDeployment As New ApplicationDeployment()
+        ''' <summary>
+        ''' The deployment of the program that asks for it: its version is that program's assembly
+        ''' version.
+        ''' </summary>
+        Public Shared ReadOnly Property CurrentDeployment As ApplicationDeployment
+            <MethodImpl(MethodImplOptions.NoInlining)>
+            Get
+                Return New ApplicationDeployment(Reflection.Assembly.GetCallingAssembly().GetName().Version)
+            End Get
+        End Property
 
         Public Function CheckForDetailedUpdate() As UpdateCheckInfo
             Dim manifest = ReadManifest()
-            Dim running = Reflection.Assembly.GetEntryAssembly().GetName().Version
             Dim newest = New Version(AttributeOf(manifest, "assemblyIdentity", "version"))
             Dim minimumText = AttributeOf(manifest, "deployment", "minimumRequiredVersion")
             Dim minimum = If(minimumText Is Nothing, Nothing, New Version(minimumText))
