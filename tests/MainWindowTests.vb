@@ -57,10 +57,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub ClosingClosesThePortAndSavesPortAndBaudForTheNextStart()
-        StartForm1()
-        form.ComPortComboBox.Text = "/dev/ttyUSB1"
-        form.comboBoxBaud.Text = "57600"
-        form.btnConnect.PerformClick()
+        Connect("/dev/ttyUSB1", "57600")
         Assert.True(form.myport.IsOpen)
 
         form.Close()

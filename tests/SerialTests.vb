@@ -4,15 +4,6 @@
 Public Class SerialTests
     Inherits FormTest
 
-    Private Sub Connect(port As String, Optional baud As String = "9600")
-        StartForm1()
-        form.ComPortComboBox.Text = port
-        form.comboBoxBaud.Text = baud
-        form.btnConnect.PerformClick()
-        ' Connect starts a receive tick of its own; later checks begin after it.
-        PumpUntil(Function() Not form.TimerRcv.Enabled)
-    End Sub
-
     <Fact>
     Public Sub OpeningThePortListClosesThePortAndListsThePorts()
         Connect("/dev/ttyUSB0")

@@ -9,12 +9,21 @@ Public MustInherit Class FormTest
     Friend form As Form1
 
     ''' <summary>Starts Form1 as the program does: the default instance that My.Application shows.</summary>
-    Friend Function StartForm1() As Form1
+    Friend Sub StartForm1()
         form = My.Forms.Form1
         form.Show()
         Application.DoEvents()
-        Return form
-    End Function
+    End Sub
+
+    ''' <summary>Starts Form1 and connects it to the port at the baud rate, as a user does.</summary>
+    Friend Sub Connect(port As String, Optional baud As String = "9600")
+        StartForm1()
+        form.ComPortComboBox.Text = port
+        form.comboBoxBaud.Text = baud
+        form.btnConnect.PerformClick()
+        ' Connect starts a receive tick of its own; later checks begin after it.
+        PumpUntil(Function() Not form.TimerRcv.Enabled)
+    End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If form IsNot Nothing AndAlso Not form.IsDisposed Then form.Close()
