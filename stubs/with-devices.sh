@@ -6,7 +6,7 @@
 # the modem-line shim preloaded, and with the machine's own /dev/ttyS* (its console) hidden.
 stubs=$(cd "$(dirname "$0")" && pwd)
 if [ -z "$WITH_DEVICES_HIDDEN" ]; then
-    dotnet build -nologo -v q "$stubs/SerialDevice" >/dev/null || exit 1
+    dotnet build -nologo -v q "$stubs/SerialDevice" || exit 1
     mkdir -p "$stubs/bin"
     gcc -shared -fPIC -o "$stubs/bin/modemlines.so" "$stubs/modemlines.c" -ldl || exit 1
     WITH_DEVICES_HIDDEN=1 exec unshare -m "$0" "$@"
