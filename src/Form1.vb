@@ -116,6 +116,8 @@ Public Class Form1
 
         Catch ex As Exception
             MessageBox.Show("Cannot connect (port is busy or non-existant)", "Arduino Serial Tester", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            btnToggle = 0
+            btnConnect.Text = "Connect"
 
         Finally
 
@@ -417,6 +419,11 @@ Public Class Form1
             End Try
         Next
 
+        ' The probes leave the shared port on the last port tried; a connection the user made is
+        ' opened again on its own port.
+        If myport.IsOpen Then myport.Close()
+        If btnToggle = 1 Then Call Connect()
+
         tboxAuto.AppendText("Done")
 
         PictureBox1.Visible = False
@@ -470,7 +477,7 @@ Public Class Form1
 
                     If Not info.IsUpdateRequired Then                'display option
 
-                        Form4.Visible = True
+                        Form4.ShowDialog()
 
                         If Form4.OKbtnClicked Then
                             Form4.OKbtnClicked = False

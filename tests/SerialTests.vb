@@ -77,8 +77,8 @@ Public Class SerialTests
     End Sub
 
     <Fact>
-    Public Sub AutoFindListsEachDeviceByKindAndPort()
-        StartForm1()
+    Public Sub AutoFindListsEachDeviceByKindAndPortAndKeepsTheConnection()
+        Connect("/dev/ttyUSB1")
         form.btnAutoFind.PerformClick()
         Assert.Equal({"SkyAlert found on /dev/ttyUSB0",
                       "SkyRoof found on /dev/ttyUSB1",
@@ -88,6 +88,12 @@ Public Class SerialTests
                       "Serial Temp Probe found on /dev/ttyUSB5",
                       "Done"}, form.tboxAuto.Lines)
         Assert.False(form.PictureBox1.Visible)
+
+        Assert.True(form.myport.IsOpen)
+        Assert.Equal("/dev/ttyUSB1", form.myport.PortName)
+        form.tboxSend.Text = "Status#"
+        form.btnSend.PerformClick()
+        Assert.True(PumpUntil(Function() form.rBoxRcv.Text.Contains("Roof closed")))
     End Sub
 
 End Class

@@ -28,14 +28,37 @@ Public Class UpdateTests
         Assert.False(My.Forms.Form4.Visible)
     End Sub
 
+    ''' <summary>Checks for updates as CheckForUpdates does, running the answer once Form4 asks.</summary>
+    Private Function CheckAnswering(manifest As String, answer As Action) As List(Of String)
+        Using asker As New Timer With {.Interval = 100}
+            AddHandler asker.Tick,
+                Sub()
+                    If My.Forms.Form4.Visible Then
+                        asker.Stop()
+                        answer()
+                    End If
+                End Sub
+            asker.Start()
+            Return CheckForUpdates(manifest)
+        End Using
+    End Function
+
     <Fact>
-    Public Sub ANewerOptionalVersionIsOffered()
+    Public Sub ANewerOptionalVersionIsOfferedAndInstalledOnlyAfterOK()
         Dim newer = New Version(Running.Major, Running.Minor, Running.Build, Running.Revision + 1)
-        Assert.Empty(CheckForUpdates(ManifestOffering(newer.ToString())))
-        Assert.True(My.Forms.Form4.Visible)
-        My.Forms.Form4.btnCancel.PerformClick()
+        Dim manifest = ManifestOffering(newer.ToString())
+        Assert.Empty(CheckAnswering(manifest, Sub() My.Forms.Form4.btnCancel.PerformClick()))
         Assert.False(My.Forms.Form4.Visible)
+        Assert.False(My.Forms.Form5.Visible)
+
+        ' The stand-in reads the manifest again to install, so without it the download fails.
+        Assert.Empty(CheckAnswering(manifest, Sub()
+                                                  IO.File.Delete(manifest)
+                                                  My.Forms.Form4.btnOK.PerformClick()
+                                              End Sub))
+        Assert.True(My.Forms.Form5.Visible)
         Assert.False(My.Forms.Form4.OKbtnClicked)
+        My.Forms.Form5.btnOK.PerformClick()
     End Sub
 
     <Fact>
