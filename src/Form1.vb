@@ -31,7 +31,7 @@ Public Class Form1
     ''' Opening the port list always closes the port and returns the buttons to the disconnected
     ''' state, then lists the ports present now. Errors are ignored.
     ''' </summary>
-    Private Sub ComboBox1_Click(sender As Object, e As EventArgs) Handles ComPortComboBox.Click
+    Private Sub ComPortComboBox_Click(sender As Object, e As EventArgs) Handles ComPortComboBox.Click
         Try
             btnSend.Enabled = False
             btnReset.Enabled = False
@@ -518,7 +518,7 @@ Public Class Form1
                 End If
             End If             'if network deployed
 
-        Catch Exception As Exception
+        Catch ex As Exception
             Form5.Visible = True
 
         End Try
