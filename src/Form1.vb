@@ -135,7 +135,7 @@ Public Class Form1
             End If
 
             ' WriteLine appends the port's NewLine, which defaults to a line feed.
-            myport.WriteLine(("") & tboxSend.Text)
+            myport.WriteLine(tboxSend.Text)
 
             TimerRcv.Interval = 500
             TimerRcv.Enabled = True
@@ -169,9 +169,9 @@ Public Class Form1
             While myport.BytesToRead > 0
 
                 If rBoxRcv.Text = "" Then
-                    rBoxRcv.Text = (("") & myport.ReadLine() + vbCrLf)
+                    rBoxRcv.Text = myport.ReadLine() + vbCrLf
                 Else
-                    rBoxRcv.AppendText(("") & myport.ReadLine() + vbCrLf)
+                    rBoxRcv.AppendText(myport.ReadLine() + vbCrLf)
                 End If
 
             End While
@@ -197,7 +197,7 @@ Public Class Form1
 
 
         Try
-            rBoxRcv.Text = ("Please wait 3 seconds for restart..." & vbCrLf & vbCrLf)
+            rBoxRcv.Text = "Please wait 3 seconds for restart..." & vbCrLf & vbCrLf
             ' A high-then-low DTR pulse restarts boards whose reset line follows DTR, as Arduino
             ' boards do.
             myport.DtrEnable = True
@@ -250,12 +250,10 @@ Public Class Form1
             ' Only Win32Exceptions with this ErrorCode are shown; other Win32Exceptions are
             ' dropped.
             If win.ErrorCode = -2147467259 Then
-                Dim exMess As String = win.Message
-                MessageBox.Show(exMess)
+                MessageBox.Show(win.Message)
             End If
         Catch ex As Exception
-            Dim exMess As String = ex.Message
-            MessageBox.Show(exMess)
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
